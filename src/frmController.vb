@@ -252,7 +252,19 @@ Partial Friend Class frmController
 
 
     Private Sub btnPenaltyEditSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPenaltyEditSave.Click
+        frmScoreboard.PenaltySave()
+    End Sub
 
+    Private Sub btnNewPenalty_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewPenaltyHome.Click, btnNewPenaltyVisitor.Click
+        frmScoreboard.PenaltyNew(sender Is btnNewPenaltyHome)
+    End Sub
+
+    Private Sub btnEditPenalty_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditPenaltyHome.Click, btnEditPenaltyVisitor.Click
+        frmScoreboard.PenaltyEdit(sender Is btnEditPenaltyHome)
+    End Sub
+
+    Private Sub btnDeletePenalty_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeletePenaltyHome.Click, btnDeletePenaltyVisitor.Click
+        frmScoreboard.PenaltyDelete(sender Is btnDeletePenaltyHome)
     End Sub
 
     Private Sub btnTimeOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTimeOut.Click
