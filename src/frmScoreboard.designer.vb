@@ -316,7 +316,7 @@ Partial Class frmScoreboard
         Me.lblPenaltyTimeVisitor.ForeColor = System.Drawing.Color.White
         Me.lblPenaltyTimeVisitor.Location = New System.Drawing.Point(802, 304)
         Me.lblPenaltyTimeVisitor.Name = "lblPenaltyTimeVisitor"
-        Me.lblPenaltyTimeVisitor.Size = New System.Drawing.Size(128, 33)
+        Me.lblPenaltyTimeVisitor.Size = New System.Drawing.Size(120, 33)
         Me.lblPenaltyTimeVisitor.Text = "Penalty"
         Me.lblPenaltyTimeVisitor.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.lblPenaltyTimeVisitor.UseMnemonic = False

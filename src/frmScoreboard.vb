@@ -342,17 +342,32 @@ Partial Friend Class frmScoreboard
     End Sub
 
     ''' <summary>
-    ''' Plays the sound over and over until SoundStop. A held key repeats KeyDown, so a sound
-    ''' already playing is left alone.
+    ''' Plays the sound over and over until SoundStop sets its Tag False. Mono's PlayLooping
+    ''' plays only once, so each pass is played here with the sound given afresh. A held key repeats KeyDown, so a sound already
+    ''' playing is left alone.
     ''' </summary>
     Private Sub SoundStart(ByRef oPlayer As Media.SoundPlayer, ByVal bytSound() As Byte)
         If Not oPlayer Is Nothing Then Exit Sub
-        oPlayer = New Media.SoundPlayer(New IO.MemoryStream(bytSound))
-        oPlayer.PlayLooping()
+        Dim oSound As New Media.SoundPlayer
+        oSound.Tag = True
+        oPlayer = oSound
+        Dim oThread As New Threading.Thread( _
+            Sub()
+                Do While CBool(oSound.Tag)
+                    oSound.Stream = New IO.MemoryStream(bytSound)
+                    oSound.PlaySync()
+                Loop
+            End Sub)
+        oThread.IsBackground = True
+        oThread.Start()
     End Sub
 
+    ''' <summary>
+    ''' Ends the loop of SoundStart and stops the pass playing.
+    ''' </summary>
     Private Sub SoundStop(ByRef oPlayer As Media.SoundPlayer)
         If oPlayer Is Nothing Then Exit Sub
+        oPlayer.Tag = False
         oPlayer.Stop()
         oPlayer = Nothing
     End Sub
