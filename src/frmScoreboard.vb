@@ -63,6 +63,7 @@ Partial Friend Class frmScoreboard
 
         ' The controller is the operator's window beside this one.
         frmController.Show()
+        ' The controller's period label holds a layout sample until it is given this text.
         ShowText(lblPeriod.Name, lblPeriod.Text)
         ApplySettings()
         NewGame()
