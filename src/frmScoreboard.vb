@@ -46,7 +46,7 @@ Partial Friend Class frmScoreboard
     Friend m_oBuzzer As Media.SoundPlayer
     Friend m_oHorn As Media.SoundPlayer
 
-    Private m_oWatch As Stopwatch = Stopwatch.StartNew()
+    Private ReadOnly m_oWatch As Stopwatch = Stopwatch.StartNew()
 
 #Region "Game"
 
@@ -197,7 +197,7 @@ Partial Friend Class frmScoreboard
 
     Private Sub tmrClock_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrClock.Tick
         Dim tsElapsed As TimeSpan = m_oWatch.Elapsed
-        m_oWatch = Stopwatch.StartNew()
+        m_oWatch.Restart()
         AdvanceClocks(tsElapsed)
         If m_bShowTimeOfDay Then ShowPeriodTime()
     End Sub
@@ -226,7 +226,7 @@ Partial Friend Class frmScoreboard
     ''' Readies the controller's edit fields for a new penalty of that team.
     ''' </summary>
     Public Sub PenaltyNew(ByVal bHome As Boolean)
-        m_oEditList = If(bHome, m_oPenaltiesHome, m_oPenaltiesVisitor)
+        m_oEditList = PenaltyList(bHome)
         m_iEditRow = -1
         frmController.txtPenaltyEditPlayer.Text = ""
         frmController.tsPenaltyEditTime.Time = TimeSpan.FromMinutes(1)
@@ -239,7 +239,7 @@ Partial Friend Class frmScoreboard
     Public Sub PenaltyEdit(ByVal bHome As Boolean)
         Dim iRow As Integer = SelectedPenalty(bHome)
         If iRow < 0 Then Exit Sub
-        m_oEditList = If(bHome, m_oPenaltiesHome, m_oPenaltiesVisitor)
+        m_oEditList = PenaltyList(bHome)
         m_iEditRow = iRow
         frmController.txtPenaltyEditPlayer.Text = CStr(m_oEditList(iRow).Player)
         frmController.tsPenaltyEditTime.Time = m_oEditList(iRow).Time
@@ -248,8 +248,7 @@ Partial Friend Class frmScoreboard
     Public Sub PenaltyDelete(ByVal bHome As Boolean)
         Dim iRow As Integer = SelectedPenalty(bHome)
         If iRow < 0 Then Exit Sub
-        Dim oList As List(Of Penalty) = If(bHome, m_oPenaltiesHome, m_oPenaltiesVisitor)
-        oList.RemoveAt(iRow)
+        PenaltyList(bHome).RemoveAt(iRow)
         m_oEditList = Nothing
         ShowPenalties()
     End Sub
@@ -280,6 +279,10 @@ Partial Friend Class frmScoreboard
         m_oEditList = Nothing
         ShowPenalties()
     End Sub
+
+    Private Function PenaltyList(ByVal bHome As Boolean) As List(Of Penalty)
+        Return If(bHome, m_oPenaltiesHome, m_oPenaltiesVisitor)
+    End Function
 
     Private Function SelectedPenalty(ByVal bHome As Boolean) As Integer
         Dim oRow As DataGridViewRow = If(bHome, frmController.dgvPenaltyListHome, frmController.dgvPenaltyListVisitor).CurrentRow
@@ -312,9 +315,11 @@ Partial Friend Class frmScoreboard
 
         For i As Integer = 1 To 2
             If i <= oList.Count Then
+                ' The LED formats the time; the controller is given the text it shows.
+                Dim ledtTime As GALRARIX.LED.LEDTime = CType(Me.Controls("ledtPenaltyTime" & sTeam & i), GALRARIX.LED.LEDTime)
+                ledtTime.Time = oList(i - 1).Time
+                ShowText(ledtTime.Name, ledtTime.Text)
                 ShowText("lednPenaltyPlayer" & sTeam & i, CStr(oList(i - 1).Player))
-                CType(Me.Controls("ledtPenaltyTime" & sTeam & i), GALRARIX.LED.LEDTime).Time = oList(i - 1).Time
-                ShowText("ledtPenaltyTime" & sTeam & i, Me.Controls("ledtPenaltyTime" & sTeam & i).Text)
             Else
                 ShowText("lednPenaltyPlayer" & sTeam & i, "")
                 ShowText("ledtPenaltyTime" & sTeam & i, "")
@@ -344,8 +349,8 @@ Partial Friend Class frmScoreboard
 
     ''' <summary>
     ''' Plays the sound over and over until SoundStop sets its Tag False. Mono's PlayLooping
-    ''' plays only once, so each pass is played here with the sound given afresh. A held key repeats KeyDown, so a sound already
-    ''' playing is left alone.
+    ''' plays only once, so each pass is played here with the sound given afresh. A held key
+    ''' repeats KeyDown, so a sound already playing is left alone.
     ''' </summary>
     Private Sub SoundStart(ByRef oPlayer As Media.SoundPlayer, ByVal bytSound() As Byte)
         If Not oPlayer Is Nothing Then Exit Sub
@@ -431,7 +436,7 @@ Partial Friend Class frmScoreboard
         If sName = ledtPeriodTime.Name Then
             hPeriodTime.Time += TimeSpan.FromSeconds(iStep)
         ElseIf sName.Contains("Penalty") Then
-            Dim oList As List(Of Penalty) = If(sName.Contains("Home"), m_oPenaltiesHome, m_oPenaltiesVisitor)
+            Dim oList As List(Of Penalty) = PenaltyList(sName.Contains("Home"))
             Dim iIndex As Integer = CInt(sName.Substring(sName.Length - 1)) - 1
             If iIndex >= oList.Count Then Exit Sub
             If TypeOf oSelected Is GALRARIX.LED.LEDNumber Then
