@@ -229,7 +229,8 @@ Partial Friend Class frmController
             btnScoreVisitorPlus1.Enter, btnSetTime.Enter, btnEditPenaltyVisitor.Enter, btnOptions.Enter, _
             txtPenaltyEditPlayer.Enter, btnScoreVisitorMinus1.Enter, btnScoreHomePlus1.Enter, tsPeriodTime.Enter, _
             btnHorn.Enter, btnBuzzer.Enter, shpInner.Enter, tsPenaltyEditTime.Enter, btnExit.Enter, _
-            btnPenaltyEditSave.Enter, ShapeContainer1.Enter, btnTimeOut.Enter, btnHelp.Enter, btnNewPenaltyHome.Enter
+            btnPenaltyEditSave.Enter, ShapeContainer1.Enter, btnTimeOut.Enter, btnHelp.Enter, btnNewPenaltyHome.Enter, _
+            dgvPenaltyListHome.Enter, dgvPenaltyListVisitor.Enter
         MyHighlight.SelectNothing()
     End Sub
 

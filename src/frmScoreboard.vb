@@ -32,9 +32,9 @@ Partial Friend Class frmScoreboard
     Friend m_oPenaltiesHome As New List(Of Penalty)
     Friend m_oPenaltiesVisitor As New List(Of Penalty)
 
-    'The list and row that Save writes to; the row is -1 for a new penalty
+    'The list and penalty that Save writes to; the penalty is Nothing for a new one
     Private m_oEditList As List(Of Penalty)
-    Private m_iEditRow As Integer
+    Private m_oEditPenalty As Penalty
 
     'True while the penalty clocks run with the period clock
     Friend m_bPenaltyClocksRunning As Boolean
@@ -207,6 +207,7 @@ Partial Friend Class frmScoreboard
     ''' the ones on the display, run.
     ''' </summary>
     Friend Sub AdvanceClocks(ByVal tsElapsed As TimeSpan)
+        Dim bPeriodRunning As Boolean = hPeriodTime.Running
         hPeriodTime.Advance(tsElapsed)
         If m_bPenaltyClocksRunning Then
             For Each oList As List(Of Penalty) In {m_oPenaltiesHome, m_oPenaltiesVisitor}
@@ -216,6 +217,8 @@ Partial Friend Class frmScoreboard
             Next
             ShowPenalties()
         End If
+        ' The penalty clocks stop with the period clock when it runs out.
+        If bPeriodRunning And Not hPeriodTime.Running Then m_bPenaltyClocksRunning = False
     End Sub
 
 #End Region
@@ -227,7 +230,7 @@ Partial Friend Class frmScoreboard
     ''' </summary>
     Public Sub PenaltyNew(ByVal bHome As Boolean)
         m_oEditList = PenaltyList(bHome)
-        m_iEditRow = -1
+        m_oEditPenalty = Nothing
         frmController.txtPenaltyEditPlayer.Text = ""
         frmController.tsPenaltyEditTime.Time = TimeSpan.FromMinutes(1)
         frmController.txtPenaltyEditPlayer.Focus()
@@ -240,7 +243,7 @@ Partial Friend Class frmScoreboard
         Dim iRow As Integer = SelectedPenalty(bHome)
         If iRow < 0 Then Exit Sub
         m_oEditList = PenaltyList(bHome)
-        m_iEditRow = iRow
+        m_oEditPenalty = m_oEditList(iRow)
         frmController.txtPenaltyEditPlayer.Text = CStr(m_oEditList(iRow).Player)
         frmController.tsPenaltyEditTime.Time = m_oEditList(iRow).Time
     End Sub
@@ -271,10 +274,12 @@ Partial Friend Class frmScoreboard
         Dim oPenalty As New Penalty
         oPenalty.Player = CInt(sPlayer)
         oPenalty.Time = frmController.tsPenaltyEditTime.Time
-        If m_iEditRow < 0 Then
+        ' The list may have changed since Edit Selected; one that ran out meanwhile is added again.
+        Dim iRow As Integer = m_oEditList.IndexOf(m_oEditPenalty)
+        If iRow < 0 Then
             m_oEditList.Add(oPenalty)
         Else
-            m_oEditList(m_iEditRow) = oPenalty
+            m_oEditList(iRow) = oPenalty
         End If
         m_oEditList = Nothing
         ShowPenalties()
@@ -517,13 +522,16 @@ Partial Friend Class frmScoreboard
     End Sub
 
     ''' <summary>
-    ''' Shows the image file in the picture box of that name on both windows; no file shows
-    ''' none. The file is read whole, so it is not kept open.
+    ''' Shows the image file in the picture box of that name on both windows; no file, or one
+    ''' that is no image, shows none. The file is read whole, so it is not kept open.
     ''' </summary>
     Private Sub ShowImage(ByVal sName As String, ByVal sPath As String)
         Dim oImage As Image = Nothing
         If IO.File.Exists(sPath) Then
-            oImage = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(sPath)))
+            Try
+                oImage = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(sPath)))
+            Catch ex As ArgumentException
+            End Try
         End If
         CType(Me.Controls(sName), PictureBox).Image = oImage
         CType(frmController.Controls(sName), PictureBox).Image = oImage

@@ -19,6 +19,7 @@ Public Class JobTests
         frmScoreboard.Tell = Sub(sMessage) m_sMessages.Add(sMessage)
         Settings.SaveWindowPositions = False
         Settings.PeriodLength = TimeSpan.FromMinutes(15)
+        Settings.TeamLogoHome = ""
         Board.Show()
         Application.DoEvents()
     End Sub
@@ -151,6 +152,15 @@ Public Class JobTests
         Board.AdvanceClocks(TimeSpan.FromSeconds(30))
         Assert.Equal("14:30", Shown("ledtPeriodTime"))
         Assert.Equal("1:00", Shown("ledtPenaltyTimeVisitor1"))
+
+        ' The penalty clocks stop when the period clock runs out.
+        Ctl.tsPeriodTime.Time = TimeSpan.FromSeconds(20)
+        Ctl.btnSetTime.PerformClick()
+        Ctl.btnStartStopAllClocks.PerformClick()
+        Board.AdvanceClocks(TimeSpan.FromSeconds(20))
+        Board.AdvanceClocks(TimeSpan.FromSeconds(20))
+        Assert.Equal("0:00", Shown("ledtPeriodTime"))
+        Assert.Equal("0:40", Shown("ledtPenaltyTimeVisitor1"))
     End Sub
 
     <Fact>
@@ -183,6 +193,16 @@ Public Class JobTests
         Assert.Equal(1, Ctl.dgvPenaltyListHome.Rows.Count)
         Assert.Equal("1:20", Shown("ledtPenaltyTimeHome1"))
         Assert.Equal("", Shown("ledtPenaltyTimeHome2"))
+
+        ' Save writes back the penalty being edited after one before it ran out.
+        AddPenalty(Ctl.btnNewPenaltyHome, "5", 120)
+        Ctl.dgvPenaltyListHome.CurrentCell = Ctl.dgvPenaltyListHome.Rows(1).Cells(0)
+        Ctl.btnEditPenaltyHome.PerformClick()
+        Board.AdvanceClocks(TimeSpan.FromSeconds(80))
+        Ctl.btnPenaltyEditSave.PerformClick()
+        Assert.Equal(1, Ctl.dgvPenaltyListHome.Rows.Count)
+        Assert.Equal("5", Shown("lednPenaltyPlayerHome1"))
+        Assert.Equal("2:00", Shown("ledtPenaltyTimeHome1"))
     End Sub
 
     <Fact>
@@ -272,7 +292,13 @@ Public Class JobTests
         Assert.Equal(sName, Shown("lblTeamNameHome"))
         Assert.Equal(sName, Settings.TeamNameHome)
 
+        ' A logo file that is no image shows none.
+        Dim sLogo As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(sLogo, "no image")
+        Settings.TeamLogoHome = sLogo
         RunOptions("Wolves", True)
+        IO.File.Delete(sLogo)
+        Assert.Null(Board.picTeamLogoHome.Image)
         Assert.Equal("Wolves", Shown("lblTeamNameHome"))
         Settings.Reload()
         Assert.Equal("Wolves", Settings.TeamNameHome)
@@ -306,6 +332,13 @@ Public Class JobTests
         Ctl.btnExit.Focus()
         Application.DoEvents()
         Assert.Null(Ctl.MyHighlight.Selected)
+
+        ' A penalty list clears it too, so its arrow keys change no element.
+        Ctl.lednPeriod.Focus()
+        Ctl.dgvPenaltyListHome.Focus()
+        Application.DoEvents()
+        Press(Ctl, Keys.Up)
+        Assert.Equal("1", Shown("lednPeriod"))
     End Sub
 
     <Fact>
