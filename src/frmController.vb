@@ -129,7 +129,7 @@ Partial Friend Class frmController
 
 #End Region
 
-#Region "Control Cascade Propertie"
+#Region "Control Cascade Properties"
 
     Private Sub frmController_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         m_oStretch = New GALRARIX.Common.Stretch(Me, Nothing)
@@ -234,7 +234,7 @@ Partial Friend Class frmController
         MyHighlight.SelectNothing()
     End Sub
 
-    'Highling Elements
+    'Highlighting Elements
     Private Sub HighlightElement_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
             lednPeriod.Enter, lednScoreHome.Enter, lednScoreVisitor.Enter, ledtPeriodTime.Enter, _
             lednPenaltyPlayerHome2.Enter, lednPenaltyPlayerHome1.Enter, lednPenaltyPlayerVisitor2.Enter, lednPenaltyPlayerVisitor1.Enter, _

@@ -244,8 +244,8 @@ Partial Friend Class frmScoreboard
         If iRow < 0 Then Exit Sub
         m_oEditList = PenaltyList(bHome)
         m_oEditPenalty = m_oEditList(iRow)
-        frmController.txtPenaltyEditPlayer.Text = CStr(m_oEditList(iRow).Player)
-        frmController.tsPenaltyEditTime.Time = m_oEditList(iRow).Time
+        frmController.txtPenaltyEditPlayer.Text = CStr(m_oEditPenalty.Player)
+        frmController.tsPenaltyEditTime.Time = m_oEditPenalty.Time
     End Sub
 
     Public Sub PenaltyDelete(ByVal bHome As Boolean)
