@@ -5,10 +5,11 @@ Imports Lacrosse_Scoreboard_Pro.GALRARIX.LED
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' One test a job of the operator's, each started from the controller as the program joins the
-''' two windows: the scoreboard is shown as the program's main form and shows the controller.
+''' One test for each of the operator's tasks, each started from the controller as the program
+''' joins the two windows: the scoreboard is shown as the program's main form and shows the
+''' controller.
 ''' </summary>
-Public Class JobTests
+Public Class OperatorTests
     Implements IDisposable
 
     Private ReadOnly m_sMessages As New List(Of String)
